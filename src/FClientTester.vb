@@ -141,8 +141,7 @@ Public Class FClientTester
             txtClientOut.AppendText("[" & Now.ToLongDateString() & " - " & Now.ToLongTimeString() & "]" & vbCrLf)
             txtClientOut.AppendText(">> Reading " & pathOfFile & " (as text)..." & vbCrLf)
             txtClientOut.AppendText("==================================" & vbCrLf)
-            ' This reads with StreamReader's default UTF-8 decoding, not DEFAULT_ENCODING.
-            stmReader = New StreamReader(pathOfFile)
+            stmReader = New StreamReader(pathOfFile, enc)
             strReadedLine = stmReader.ReadLine()
             While (strReadedLine IsNot Nothing)
                 txtClientOut.AppendText(strReadedLine & vbCrLf)
