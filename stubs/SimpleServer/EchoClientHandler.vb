@@ -21,9 +21,6 @@ Namespace it.l.r.h.network.socket.simpleserver.core
 
         Public Property AsBinary As Boolean
 
-        Public Sub New()
-        End Sub
-
         Public Sub SetEndMessage(ByVal s As String)
             m_EndMessage = s
         End Sub
