@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Net.Sockets
 Imports System.Text
 Imports Xunit
 
@@ -64,7 +63,7 @@ Public Class EchoServerTests
     <Fact>
     Public Sub OutputTab_ShowsLogOrErrorWhenThereIsNone()
         Using w As New FormDriver()
-            Dim tabs As System.Windows.Forms.TabControl = CType(w.Form.Controls.Find("tabctrlMain", True)(0), System.Windows.Forms.TabControl)
+            Dim tabs As System.Windows.Forms.TabControl = w.Tabs()
             Dim enterOutputTab As Action = Sub()
                                                tabs.SelectedIndex = 0
                                                tabs.Focus()

@@ -17,6 +17,10 @@ Public Class FormDriver
         Return CType(Form.Controls.Find(name, True)(0), TextBox)
     End Function
 
+    Public Function Tabs() As TabControl
+        Return CType(Form.Controls.Find("tabctrlMain", True)(0), TabControl)
+    End Function
+
     Public Sub Click(ByVal name As String)
         CType(Form.Controls.Find(name, True)(0), Button).PerformClick()
     End Sub

@@ -7,7 +7,7 @@ Public Class StartTests
     <Fact>
     Public Sub Start_OpensOnControlsTabWithDefaults()
         Using w As New FormDriver()
-            Assert.Equal("Controlli", CType(w.Form.Controls.Find("tabctrlMain", True)(0), System.Windows.Forms.TabControl).SelectedTab.Text)
+            Assert.Equal("Controlli", w.Tabs().SelectedTab.Text)
             Assert.Equal("Il server è attivo?" & vbCrLf & "FINE-FILE", w.Box("txtData").Text)
             Assert.Equal("666", w.Box("txtPort").Text)
             Assert.Equal("555", w.Box("txtEchoSeverPort").Text)
