@@ -27,6 +27,7 @@ Public Class EchoServerTester
 			Me.println(vbCrLf + "SERVER TESTER START" + vbCrLf)
 		Catch ex As Exception
 			Console.WriteLine(ex.StackTrace)
+			Throw
 		End Try
 	End Sub
 
@@ -42,7 +43,9 @@ Public Class EchoServerTester
 			' Clearing the reference makes a second Halt call do nothing.
 			m_Server = Nothing
 			Me.println(vbCrLf + "SERVER TESTER (MAYBE) END" + vbCrLf)
+			Return True
 		End If
+		Return False
 	End Function
 
 	Protected Overridable Sub println(ByVal s As String)

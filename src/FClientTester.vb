@@ -86,10 +86,9 @@ Public Class FClientTester
         inputData = txtData.Text
 
         enc     = Encoding.GetEncoding(DEFAULT_ENCODING)
-        ' This CInt is outside the Try, so a non-numeric port is not reported through Mex.
-        port         = CInt(txtPort.Text)
         serverHost   = txtHostServer.Text
         Try
+            port         = CInt(txtPort.Text)
             txtClientOut.AppendText(vbCrLf)
             txtClientOut.AppendText("=.=.=.=.=.=.=.=.=.=.=.=.=.=.=.=.=." & vbCrLf)
             txtClientOut.AppendText("[" & Now.ToLongDateString() & " - " & Now.ToLongTimeString() & "]" & vbCrLf)
@@ -120,14 +119,14 @@ Public Class FClientTester
             ' FileMode.Create truncates the reply of the previous send.
             bw = New BinaryWriter(New FileStream(pathOfFile, FileMode.Create))
             Try
-                ' Copying stops when ReadByte throws, either at end of stream or on a socket
-                ' error. The empty Catch keeps whatever bytes were already written.
+                ' Copying stops when ReadByte throws at end of stream; a socket error goes on to
+                ' the outer Catch.
                 bResp = br.ReadByte
                 While bResp <> -1
                     bw.Write(bResp)
                     bResp = br.ReadByte
                 End While
-            Catch ex As Exception
+            Catch ex As EndOfStreamException
                 'nop
             End Try
             ' The writer must be closed before the StreamReader below opens the same file. Setting
@@ -154,7 +153,7 @@ Public Class FClientTester
             Mex(ex.Message & vbCrLf & ex.StackTrace, True)
         Finally
             ' Closing the client also closes netStream and the BinaryReader on it.
-            If client IsNot Nothing AndAlso client.Connected Then
+            If client IsNot Nothing Then
                 client.Close()
             End If
             If Not bw Is Nothing Then
@@ -179,14 +178,19 @@ Public Class FClientTester
 
     Private Sub btnLaunchEchoServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLaunchEchoServer.Click
         txtOutEchoServer.Text = ""
-        ' The running echo server is halted before a new one is created on the chosen port. Each
-        ' click therefore restarts it.
-        If EchoServer IsNot Nothing Then
-            EchoServer.Halt()
-        End If
-        EchoServer = Nothing
-        EchoServer = New EchoServerTester(CInt(txtEchoSeverPort.Text), txtOutEchoServer)
-        txtClientOut.AppendText(vbCrLf & vbCrLf & "New EchoServer On (see Out Echo Server tab)")
+        Try
+            Dim port As Integer = CInt(txtEchoSeverPort.Text)
+            ' The running echo server is halted before a new one is created on the chosen port. Each
+            ' click therefore restarts it.
+            If EchoServer IsNot Nothing Then
+                EchoServer.Halt()
+            End If
+            EchoServer = Nothing
+            EchoServer = New EchoServerTester(port, txtOutEchoServer)
+            txtClientOut.AppendText(vbCrLf & vbCrLf & "New EchoServer On (see Out Echo Server tab)")
+        Catch ex As Exception
+            Mex(ex.Message & vbCrLf & ex.StackTrace, True)
+        End Try
     End Sub
 
     Private Sub tabOutEchoServer_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabOutEchoServer.Enter
