@@ -1,9 +1,4 @@
-Imports System.Console
-Imports System.Net.Sockets
-
 Imports System.IO
-
-
 Imports it.l.r.h.network.socket.simpleserver.core
 
 '''	<summary>

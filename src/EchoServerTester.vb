@@ -1,10 +1,4 @@
-Imports System.Console
-Imports System.Net.Sockets
-
-
-
-Imports System.Windows.Forms 
-
+Imports System.Windows.Forms
 Imports it.l.r.h.network.socket.simpleserver.core
 
 ''' <summary>
