@@ -10,13 +10,13 @@ Public Class EchoServerTester
 	Protected m_Server As Server
 	Protected m_TextBox As TextBox
 
-	Public Sub New(ByVal p As Integer, ByVal tb As TextBox)
+	Public Sub New(ByVal port As Integer, ByVal tb As TextBox)
 		MyBase.New()
 		Try
 			m_TextBox = tb
 			Dim handler As New EchoClientHandlerTester()
 			handler.AsBinary = False
-			m_Server = New Server("SERVER TESTER", p, handler, Nothing, Nothing)
+			m_Server = New Server("SERVER TESTER", port, handler, Nothing, Nothing)
 			m_Server.Start()
 			Me.println(vbCrLf + "SERVER TESTER START" + vbCrLf)
 		Catch ex As Exception

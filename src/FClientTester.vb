@@ -44,13 +44,13 @@ Public Class FClientTester
         Dim sConf   As String
         Dim sCmd    As String = txtServerExe.Text.Trim()
         Dim sParam  As String
-        Dim sRow    As String = txtPort.Text
+        Dim sPort   As String = txtPort.Text
         ' Example: port "666" and config "srv.conf" give "-port:666 -pathconfig:srv.conf". If both
         ' boxes are blank, the parameter string is empty.
-        sRow = If(sRow.Trim() <> "", "-port:" & sRow.Trim() & " ", "")
+        sPort = If(sPort.Trim() <> "", "-port:" & sPort.Trim() & " ", "")
         sConf = txtConfServer.Text
-        sConf = If(sConf.Trim() <> "", "-pathconfig:" & txtConfServer.Text.Trim() & " ", "")
-        sParam = (sRow & sConf).Trim()
+        sConf = If(sConf.Trim() <> "", "-pathconfig:" & sConf.Trim() & " ", "")
+        sParam = (sPort & sConf).Trim()
         Try
             MCRRUtil.ExeLauncher(sCmd, sParam, False)
         Catch ex As Exception
