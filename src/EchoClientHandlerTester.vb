@@ -37,9 +37,6 @@ Public Class EchoClientHandlerTester
 
 	Protected Overloads Overrides Sub InitFromTemplate(ByVal c As System.Net.Sockets.TcpClient, ByVal s As Server, ByVal sid As String, Optional ByVal clienthandler As IClientHandler = Nothing)
 		MyBase.InitFromTemplate(c, s, sid, clienthandler)
-		If Not clienthandler Is Nothing Then
-			Dim t_ect As EchoClientHandlerTester = TryCast(clienthandler, EchoClientHandlerTester)
-		End If
 	End Sub
 
 	Protected Sub PrepareLogs()

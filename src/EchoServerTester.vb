@@ -11,7 +11,6 @@ Public Class EchoServerTester
 	Protected m_TextBox As TextBox
 
 	Public Sub New(ByVal port As Integer, ByVal tb As TextBox)
-		MyBase.New()
 		Try
 			m_TextBox = tb
 			Dim handler As New EchoClientHandlerTester()
