@@ -65,30 +65,30 @@ Public Class FClientTester
     End Sub
 
     Private Sub btnSendData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendData.Click
-        Me.Text      = ""
-        Dim br                        As BinaryReader       = Nothing
-        Dim bw                      As BinaryWriter       = Nothing
-        Dim client          As TcpClient
-        Dim bResp                    As Byte
-        Dim enc        As Encoding
-        Dim pathOfFile           As String
-        Dim strReadedLine           As String
-        Dim serverHost             As String
-        Dim inputData               As String
-        Dim netStream             As NetworkStream
-        Dim writer            As StreamWriter
-        Dim port              As Integer
-        Dim stmReader               As StreamReader       = Nothing
+        Me.Text = ""
+        Dim br            As BinaryReader  = Nothing
+        Dim bw            As BinaryWriter  = Nothing
+        Dim client        As TcpClient
+        Dim bResp         As Byte
+        Dim enc           As Encoding
+        Dim pathOfFile    As String
+        Dim strReadedLine As String
+        Dim serverHost    As String
+        Dim inputData     As String
+        Dim netStream     As NetworkStream
+        Dim writer        As StreamWriter
+        Dim port          As Integer
+        Dim stmReader     As StreamReader  = Nothing
 
         writer = Nothing
         netStream = Nothing
         client = Nothing
         inputData = txtData.Text
 
-        enc     = Encoding.GetEncoding(DEFAULT_ENCODING)
-        serverHost   = txtHostServer.Text
+        enc = Encoding.GetEncoding(DEFAULT_ENCODING)
+        serverHost = txtHostServer.Text
         Try
-            port         = CInt(txtPort.Text)
+            port = CInt(txtPort.Text)
             txtClientOut.AppendText(vbCrLf)
             txtClientOut.AppendText("=.=.=.=.=.=.=.=.=.=.=.=.=.=.=.=.=." & vbCrLf)
             txtClientOut.AppendText("[" & Now.ToLongDateString() & " - " & Now.ToLongTimeString() & "]" & vbCrLf)
