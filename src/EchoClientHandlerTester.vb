@@ -35,7 +35,7 @@ Public Class EchoClientHandlerTester
 		My.Computer.FileSystem.WriteAllText(m_logFile, vbCrLf + text + vbCrLf, True)
 	End Sub
 
-	Protected Overloads Overrides Sub InitFromTemplate(ByVal c As System.Net.Sockets.TcpClient, ByVal s As Server, ByVal sid As String, Optional ByVal clienthandler As IClientHandler = Nothing)
+	Protected Overrides Sub InitFromTemplate(ByVal c As System.Net.Sockets.TcpClient, ByVal s As Server, ByVal sid As String, Optional ByVal clienthandler As IClientHandler = Nothing)
 		MyBase.InitFromTemplate(c, s, sid, clienthandler)
 	End Sub
 
