@@ -35,10 +35,6 @@ Public Class EchoClientHandlerTester
 		My.Computer.FileSystem.WriteAllText(m_logFile, vbCrLf + text + vbCrLf, True)
 	End Sub
 
-	Protected Overrides Sub InitFromTemplate(ByVal c As System.Net.Sockets.TcpClient, ByVal s As Server, ByVal sid As String, Optional ByVal clienthandler As IClientHandler = Nothing)
-		MyBase.InitFromTemplate(c, s, sid, clienthandler)
-	End Sub
-
 	Protected Sub PrepareLogs()
 		Dim curr As String = My.Application.Info.DirectoryPath + "\logs"
 		If Not Directory.Exists(curr) Then
